@@ -9,6 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()> _
     Public Class theatre_theatremedicineacceptance_aspx
         Inherits Global.Theatre_MedicineAcceptance
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __fileDependencies As Object
@@ -872,7 +873,6 @@ Namespace ASP
             Dim contentPanel As New UpdatePanel()
             UpdParameter = contentPanel
             contentPanel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control11))
-            CType(contentPanel, IAttributeAccessor).SetAttribute("style", "width: 100%;")
             contentPanel.ID = "UpdParameter"
             Return contentPanel
         End Function
