@@ -19,7 +19,7 @@ Public Class Login
         End If
         context.Session("UserCode") = request("UserCode")
         context.Session("HoCode") = request("HoCode")
-        context.Session("OutletCode") = If(String.IsNullOrEmpty(request("OutletCode")), Nothing, request("OutletCode"))
+        context.Session("OutletCode") = request("OutletCode")
         context.Response.Redirect("~/Theatre/TheatreMedicineAcceptance.aspx", False)
     End Sub
 End Class

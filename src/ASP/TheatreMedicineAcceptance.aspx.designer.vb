@@ -112,6 +112,7 @@ Namespace ASP
             paginationLink = __BuildControl__control9()
             parser.AddParsedSubObject(paginationLink)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf &
+                "    <script src=""../Script/jquery-1.7.1.min.js""></script>" & vbCrLf &
                 "    <script src=""../Script/jquery-ui-1.8.16.custom.min.js""></script>" & vbCrLf &
                 "    <script type=""text/javascript"">" & vbCrLf &
                 vbCrLf &
@@ -119,10 +120,15 @@ Namespace ASP
                 vbCrLf &
                 "        });" & vbCrLf &
                 vbCrLf &
+                "        function ShowError(kind, message) {" & vbCrLf &
+                "            alert(kind + ': ' + message);" & vbCrLf &
+                "        }" & vbCrLf &
+                vbCrLf &
                 "        function LoadDetails(ctrl) {" & vbCrLf &
                 "            var slno = $(ctrl).closest('tr').find(""#hidSlno"").val();" & vbCrLf &
                 "            var ptno = $(ctrl).closest('tr').find(""#hidPtno"").val();" & vbCrLf &
                 "            var bmcSlno = $(ctrl).closest('tr').find(""#hidBmcSlno"").val();" & vbCrLf &
+                "            $(ctrl).closest('tr').find(""input[id*='btnViewDetails']"").click();" & vbCrLf &
                 vbCrLf &
                 "        }" & vbCrLf &
                 "    </script>" & vbCrLf &

@@ -11,6 +11,7 @@
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" />
 
     <link href="../CSS/jquery-DT-pagination.css" rel="stylesheet" type="text/css" />
+    <script src="../Script/jquery-1.7.1.min.js"></script>
     <script src="../Script/jquery-ui-1.8.16.custom.min.js"></script>
     <script type="text/javascript">
 
@@ -18,10 +19,15 @@
 
         });
 
+        function ShowError(kind, message) {
+            alert(kind + ': ' + message);
+        }
+
         function LoadDetails(ctrl) {
             var slno = $(ctrl).closest('tr').find("#hidSlno").val();
             var ptno = $(ctrl).closest('tr').find("#hidPtno").val();
             var bmcSlno = $(ctrl).closest('tr').find("#hidBmcSlno").val();
+            $(ctrl).closest('tr').find("input[id*='btnViewDetails']").click();
 
         }
     </script>
