@@ -52,12 +52,13 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' when any of them is no longer pending.
         ''' </summary>
         Public Function SaveMedicineAcceptence(drSlnos As List(Of String), userCode As String) As Boolean
+            Dim ids As Integer() = drSlnos.Select(Function(s) CInt(s)).Distinct().ToArray()
             Using connection = OpenConnection(), transaction = connection.BeginTransaction(),
                   cmd As New NpgsqlCommand("UPDATE delivery SET accepted_by = @user_code, accepted_at = now()" &
                                            " WHERE dr_slno = ANY(@dr_slnos) AND accepted_at IS NULL", connection, transaction)
                 cmd.Parameters.AddWithValue("user_code", userCode)
-                cmd.Parameters.AddWithValue("dr_slnos", drSlnos.Select(Function(s) CInt(s)).Distinct().ToArray())
-                If cmd.ExecuteNonQuery() <> drSlnos.Distinct().Count() Then
+                cmd.Parameters.AddWithValue("dr_slnos", ids)
+                If cmd.ExecuteNonQuery() <> ids.Length Then
                     transaction.Rollback()
                     Return False
                 End If
