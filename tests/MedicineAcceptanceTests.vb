@@ -71,6 +71,9 @@ Public Class MedicineAcceptanceTests
         Assert.DoesNotContain(Tag & "-ELSE", html)
         Assert.Equal("3", HiddenFields(html)("hdndecimalcount"))
         Assert.Contains("$('#RptMedAcept_btnViewDetails_0').click();", html)
+        ' The page loads jQuery before its UI plugin, and the site serves it.
+        Assert.InRange(html.IndexOf("../Script/jquery-1.7.1.min.js"), 0, html.IndexOf("../Script/jquery-ui-1.8.16.custom.min.js"))
+        Assert.Contains("jQuery", Await Client.GetStringAsync(Site & "/Script/jquery-1.7.1.min.js"))
     End Function
 
     <Fact>
