@@ -7,7 +7,7 @@ Imports Cylaza.Mediware.CAS.Domain
 Partial Public Class Theatre_MedicineAcceptance
     Inherits System.Web.UI.Page
     Dim _genFun As New GenFunction
-    Dim _ThaterBll As New Cylaza.Mediware.CAS.Domain.TheaterBLL
+    Dim _TheaterBll As New Cylaza.Mediware.CAS.Domain.TheaterBLL
     Dim decimalcount As Integer
 
     Protected Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -15,18 +15,18 @@ Partial Public Class Theatre_MedicineAcceptance
         If Not Page.IsPostBack Then
             ' Only computed on first load. A new page instance handles each postback, so this
             ' field is 0 then; the hidden field carries the value to the client instead.
-            decimalcount = CInt(_ThaterBll.GetDecimalRoundHospital(CStr(Session("HoCode"))))
+            decimalcount = CInt(_TheaterBll.GetDecimalRoundHospital(CStr(Session("HoCode"))))
             hdndecimalcount.Value = CStr(decimalcount)
-            FillRepater()
+            FillRepeater()
         End If
     End Sub
 
-    Private Sub FillRepater()
+    Private Sub FillRepeater()
         Dim dt As New DataTable
         Try
             ' Without an outlet in session, nothing is loaded and only a warning is shown.
             If Session("OutletCode") <> Nothing Then
-                dt = _ThaterBll.GetMedicineAcceptanceorDeliveryMaster("A"c, CStr(Session("OutletCode")))
+                dt = _TheaterBll.GetMedicineAcceptanceorDeliveryMaster("A"c, CStr(Session("OutletCode")))
 
                 If dt.Rows.Count > 0 Then
                     RptMedAcept.DataSource = dt
@@ -73,7 +73,7 @@ Partial Public Class Theatre_MedicineAcceptance
 
     Private Sub FillMedicineAcceptanceDetails(BmcSlno As String)
         Dim dtDetail As New DataTable
-        dtDetail = _ThaterBll.GetMedicineAcceptanceDetails(BmcSlno)
+        dtDetail = _TheaterBll.GetMedicineAcceptanceDetails(BmcSlno)
         rptMedDetails.DataSource = dtDetail
         rptMedDetails.DataBind()
     End Sub
@@ -81,7 +81,7 @@ Partial Public Class Theatre_MedicineAcceptance
     Protected Sub btnSave_ServerClick(sender As Object, e As System.EventArgs) Handles btnSave.ServerClick
         Try
             btnSave.Disabled = True
-            Dim xmlPtCode As New List(Of String)
+            Dim drSlnos As New List(Of String)
 
             Dim i As Integer = 0
             ' Only ticked rows are collected, keyed by their trimmed hidden serial number.
@@ -92,18 +92,18 @@ Partial Public Class Theatre_MedicineAcceptance
                 If chkConfirm.Checked = True Then
                     Dim objSlno = item.FindControl("hidDrSlno")
                     Dim hidDrSlno As HtmlInputHidden = DirectCast(objSlno, System.Web.UI.HtmlControls.HtmlInputHidden)
-                    xmlPtCode.Add(hidDrSlno.Value.Trim)
+                    drSlnos.Add(hidDrSlno.Value.Trim)
                 End If
             Next
             ' The save call is skipped when nothing is ticked; focus then goes to the first
             ' checkbox.
-            If xmlPtCode.Count > 0 Then
+            If drSlnos.Count > 0 Then
                 Dim Confirm As Boolean = False
-                Confirm = _ThaterBll.SaveMedicineAcceptence(xmlPtCode, CStr(Session("UserCode")))
+                Confirm = _TheaterBll.SaveMedicineAcceptence(drSlnos, CStr(Session("UserCode")))
                 If Confirm = True Then
                     _genFun.RunScript(Me, "ShowError('Info','Data saved successfully ');", True)
                     ' Rebinds from the database so the list shows the saved state.
-                    FillRepater()
+                    FillRepeater()
                     ' hdnFocus holds a selector the page script uses to place focus.
                     hdnFocus.Value = "input[aria-controls='tblMedAcept']"
                 Else
