@@ -15,7 +15,7 @@ Partial Public Class Theatre_MedicineAcceptance
         If Not Page.IsPostBack Then
             ' Only computed on first load. A new page instance handles each postback, so this
             ' field is 0 then; the hidden field carries the value to the client instead.
-            decimalcount = CInt(_TheaterBll.GetDecimalRoundHospital(CStr(Session("HoCode"))))
+            decimalcount = _TheaterBll.GetDecimalRoundHospital(CStr(Session("HoCode")))
             hdndecimalcount.Value = CStr(decimalcount)
             FillRepeater()
         End If
@@ -72,8 +72,7 @@ Partial Public Class Theatre_MedicineAcceptance
     End Sub
 
     Private Sub FillMedicineAcceptanceDetails(BmcSlno As String)
-        Dim dtDetail As New DataTable
-        dtDetail = _TheaterBll.GetMedicineAcceptanceDetails(BmcSlno)
+        Dim dtDetail As DataTable = _TheaterBll.GetMedicineAcceptanceDetails(BmcSlno)
         rptMedDetails.DataSource = dtDetail
         rptMedDetails.DataBind()
     End Sub
@@ -83,23 +82,19 @@ Partial Public Class Theatre_MedicineAcceptance
             btnSave.Disabled = True
             Dim drSlnos As New List(Of String)
 
-            Dim i As Integer = 0
             ' Only ticked rows are collected, keyed by their trimmed hidden serial number.
             For Each item As RepeaterItem In RptMedAcept.Items
-                Dim obj = item.FindControl("ChkConfirm")
-                Dim chkConfirm As HtmlInputCheckBox = DirectCast(obj, System.Web.UI.HtmlControls.HtmlInputCheckBox)
+                Dim chkConfirm As HtmlInputCheckBox = DirectCast(item.FindControl("ChkConfirm"), HtmlInputCheckBox)
 
                 If chkConfirm.Checked = True Then
-                    Dim objSlno = item.FindControl("hidDrSlno")
-                    Dim hidDrSlno As HtmlInputHidden = DirectCast(objSlno, System.Web.UI.HtmlControls.HtmlInputHidden)
+                    Dim hidDrSlno As HtmlInputHidden = DirectCast(item.FindControl("hidDrSlno"), HtmlInputHidden)
                     drSlnos.Add(hidDrSlno.Value.Trim)
                 End If
             Next
             ' The save call is skipped when nothing is ticked; focus then goes to the first
             ' checkbox.
             If drSlnos.Count > 0 Then
-                Dim Confirm As Boolean = False
-                Confirm = _TheaterBll.SaveMedicineAcceptence(drSlnos, CStr(Session("UserCode")))
+                Dim Confirm As Boolean = _TheaterBll.SaveMedicineAcceptence(drSlnos, CStr(Session("UserCode")))
                 If Confirm = True Then
                     _genFun.RunScript(Me, "ShowError('Info','Data saved successfully ');", True)
                     ' Rebinds from the database so the list shows the saved state.
